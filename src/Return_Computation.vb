@@ -1,0 +1,18 @@
+Imports WolframAlphaNET
+
+Public Class Return_Computation
+    Private Sub Title_TextChanged(sender As Object, e As EventArgs) Handles Title.TextChanged
+        ' Title must not be empty: Substring(0, 1) throws otherwise.
+        Lt.Text = Title.Text.Substring(0, 1).ToString
+    End Sub
+    Private Sub Subtitle_TextChanged(sender As Object, e As EventArgs) Handles Subtitle.TextChanged
+        ' Subtitle text arriving ends the waiting state.
+        PictureBox3.Visible = False
+        Label5.Visible = False
+        Panel4.AutoScroll = True
+    End Sub
+
+    Private Sub StopB_Click(sender As Object, e As EventArgs) Handles StopB.Click
+        Me.ParentForm.Close()
+    End Sub
+End Class
