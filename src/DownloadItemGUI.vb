@@ -188,8 +188,7 @@ Public Class DownloadItemGUI
 
         Transition.run(Me, "Width", 0, New TransitionType_CriticalDamping(800))
         Try
-            ' Remove affects this control only when the form is its direct parent.
-            ParentForm.Controls.Remove(Me)
+            Parent.Controls.Remove(Me)
         Catch ex As Exception
         End Try
 
@@ -198,12 +197,13 @@ Public Class DownloadItemGUI
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Button2.Text = "Pause" Then
-            WC.Resume()
-        ElseIf Button2.Text = "Resume" Then
             If WC.CanPause Then
                 WC.Pause()
-
+                Button2.Text = "Resume"
             End If
+        ElseIf Button2.Text = "Resume" Then
+            WC.Resume()
+            Button2.Text = "Pause"
         End If
     End Sub
 

@@ -52,10 +52,10 @@ Public Class RitaSkin
     Public Sub Active()
 
     End Sub
-    Dim f As Framework
-    Dim i As AppFramework
-    Dim a As AppDrawer
-    Dim s As Speak
+    Dim f As New Framework
+    Dim i As New AppFramework
+    Dim a As New AppDrawer
+    Dim s As New Speak
     Dim bb As Boolean
 
     Private Sub Skin_Load(sender As Object, e As EventArgs) Handles MyBase.Load

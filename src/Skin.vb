@@ -7,10 +7,10 @@ Public Class Skin
     Private drag As Boolean
     Private mousex As Integer
     Private mousey As Integer
-    Private f As Framework
-    Private i As AppFramework
-    Private a As AppDrawer
-    Private s As Speak
+    Private f As New Framework
+    Private i As New AppFramework
+    Private a As New AppDrawer
+    Private s As New Speak
 
 
 #End Region

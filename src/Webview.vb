@@ -46,7 +46,7 @@ Public Class Webview
 
 
         Else
-            My.Settings.BookmarkLog.Add(CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text = SubCore2.DocumentTitle & " - " & Core.Address.ToString)
+            My.Settings.BookmarkLog.Add(SubCore2.DocumentTitle & " - " & Core.Address.ToString)
         End If
     End Function
     ''' <summary>
@@ -244,7 +244,7 @@ Public Class Webview
         If My.Settings.savepagedata Then
             ' The date entries and the address entries are added together, so they pair up by
             ' index.
-            My.Settings.HDate.Add(Today.Date.Day.ToString & "\" & Today.Date.Month.ToString & "\" & Today.Date.Year.ToString & "    " & SubCore.DocumentTitle)
+            My.Settings.HDate.Add(Today.Date.Day.ToString & "\" & Today.Date.Month.ToString & "\" & Today.Date.Year.ToString & "    " & SubCore2.DocumentTitle)
             My.Settings.HistoryLog.Add(Core.Address.ToString())
             ' Settings are saved on every title change, failure pages included.
             My.Settings.Save()

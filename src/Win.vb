@@ -15,7 +15,9 @@ Public Class Win
         i.hist()
     End Function
     Public Function histclear()
-
+        My.Settings.HistoryLog.Clear()
+        My.Settings.HDate.Clear()
+        My.Settings.Save()
     End Function
     Private Sub Win_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.WindowState = FormWindowState.Maximized Then

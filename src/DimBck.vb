@@ -1,0 +1,5 @@
+''' <summary>
+''' A dark, half transparent screen behind ErrorHandler.
+''' </summary>
+Public Class DimBck
+End Class
