@@ -166,7 +166,7 @@ Namespace CefSharp.WinForms
         Private historyIndex As Integer = -1
         Private loadId As Integer
         Private lastSource As String = ""
-        Private menuStrip As ContextMenuStrip
+        Private ReadOnly menuStrip As New ContextMenuStrip()
 
         Public Event AddressChanged As EventHandler(Of Global.CefSharp.AddressChangedEventArgs)
         Public Event FrameLoadStart As EventHandler(Of Global.CefSharp.FrameLoadStartEventArgs)
@@ -199,7 +199,9 @@ Namespace CefSharp.WinForms
             view.WordWrap = True
             view.Dock = DockStyle.Fill
             view.BackColor = Color.White
-            AddHandler view.MouseUp, AddressOf View_MouseUp
+            view.ContextMenu = Nothing
+            view.ContextMenuStrip = menuStrip
+            AddHandler menuStrip.Opening, AddressOf Menu_Opening
             Controls.Add(view)
             If Not String.IsNullOrEmpty(address) Then Load(address)
         End Sub
@@ -395,13 +397,13 @@ Namespace CefSharp.WinForms
             End Try
         End Sub
 
-        ' Right click: the menu handler fills the model; a chosen item goes back to it.
-        Private Sub View_MouseUp(sender As Object, e As MouseEventArgs)
-            If e.Button <> MouseButtons.Right OrElse MenuHandler Is Nothing Then Return
+        ' Right click opens the view's menu: the menu handler fills the model; a chosen item goes back
+        ' to it.
+        Private Sub Menu_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs)
+            menuStrip.Items.Clear()
+            If MenuHandler Is Nothing Then e.Cancel = True : Return
             Dim model As New Global.CefSharp.MenuModel()
             MenuHandler.OnBeforeContextMenu(Me, model)
-            If menuStrip IsNot Nothing Then menuStrip.Dispose()
-            menuStrip = New ContextMenuStrip()
             For i As Integer = 0 To model.Count - 1
                 Dim commandId As Integer = model.GetCommandIdAt(i)
                 If commandId = -1 Then
@@ -412,7 +414,7 @@ Namespace CefSharp.WinForms
                     menuStrip.Items.Add(item)
                 End If
             Next
-            If menuStrip.Items.Count > 0 Then menuStrip.Show(view, e.Location)
+            e.Cancel = menuStrip.Items.Count = 0
         End Sub
 
     End Class
