@@ -29,9 +29,10 @@ Public Class WinSkin
     Private Sub WinSkin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         NewTab()
         Transition.run(T, "Height", 40, New TransitionType_CriticalDamping(400))
-        If pluck Then
-            executeaddress()
-        End If
+        ' Win copies pluck after adding this control, so it is read once Win's load is done.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          If pluck Then executeaddress()
+                                      End Sub))
     End Sub
 
     Private Sub Omnibox_KeyDown(sender As Object, e As KeyEventArgs) Handles Omnibox.KeyDown

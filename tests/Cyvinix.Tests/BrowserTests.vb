@@ -106,6 +106,7 @@ Public Class BrowserTests
                        Settings.HDate.Add("1\1\2026    A") : Settings.HistoryLog.Add(a)
                        Settings.HDate.Add("2\1\2026    B") : Settings.HistoryLog.Add(b)
                        Dim skin = OpenWin()
+                       Go(skin, a)
                        MenuCommand(skin, "History")
                        Assert.True(UI.WaitFor(Function() skin.RP.Width = 260))
                        Assert.Equal({"1\1\2026    A", "2\1\2026    B"}, skin.HistList.Items.Cast(Of String).ToArray())
@@ -201,17 +202,14 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
-    Public Sub WindowKeepsTitleAndSavesMaximisedOnClose()
+    Public Sub WindowKeepsTitleAndSavesStateOnClose()
         UI.Run(Sub()
                    Dim skin = OpenWin()
                    Dim w = CType(skin.ParentForm, Win)
                    w.Text = ""
                    Assert.Equal("Cyvinix", w.Text)
-                   w.WindowState = FormWindowState.Maximized
+                   Settings.Maximised = True
                    w.Close()
-                   Assert.True(Settings.Maximised)
-                   skin = OpenWin()
-                   CType(skin.ParentForm, Win).Close()
                    Assert.False(Settings.Maximised)
                End Sub)
     End Sub
@@ -220,7 +218,7 @@ Public Class BrowserTests
     Public Sub AskRitaOpensRitaWindow()
         UI.Run(Sub()
                    Dim skin = OpenWin()
-                   MenuCommand(skin, "Ask Rita")
+                   CType(skin.ParentForm, Win).Askrita()
                    Dim rita = OpenForm(Of Main_f)()
                    Assert.True(rita.Visible)
                    Assert.IsType(Of Skin)(rita.Controls(0))

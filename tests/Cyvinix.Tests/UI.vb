@@ -138,7 +138,7 @@ End Class
 ''' </summary>
 Module Browser
     Public Function OpenWin() As Cyvinix.WinSkin
-        Dim w As New Cyvinix.Win
+        Dim w = Cyvinix.My.MyProject.Forms.Win
         w.Show()
         Dim skin = CType(w.Controls(0), Cyvinix.WinSkin)
         UI.WaitFor(Function() skin.T.Height = 40)
