@@ -110,6 +110,12 @@ Public Class Skin
 
     End Sub
 
+    Private Sub Showloader_Tick(sender As Object, e As EventArgs) Handles Showloader.Tick
+        ' The title bar, hidden in the designer, is shown once the window is up.
+        Panel4.Visible = True
+        Showloader.Stop()
+    End Sub
+
     Private Sub Panel8_MouseEnter(sender As Object, e As EventArgs) Handles Panel8.MouseEnter
         Me.Button6.Visible = True
     End Sub

@@ -65,7 +65,7 @@ Module UI
 End Module
 
 ''' <summary>
-''' Serves files from memory on 127.0.0.1, a slow file in small timed chunks.
+''' Serves files from memory on 127.0.0.1, the slow file to the downloader in small timed chunks.
 ''' </summary>
 Public Class Site : Implements IDisposable
     Private ReadOnly Listener As New Net.HttpListener
@@ -118,10 +118,14 @@ Public Class Site : Implements IDisposable
             c.Response.ContentType = f.Item1
             c.Response.ContentLength64 = f.Item2.Length
             If c.Request.HttpMethod = "HEAD" Then c.Response.Close() : Return
-            Dim chunk = If(name = SlowFile, 16384, f.Item2.Length)
+            ' The download list fetches a file twice (once as its picture): only the downloader's
+            ' own request, known by its agent, is slowed.
+            Dim slow = name = SlowFile AndAlso c.Request.UserAgent = "Cyvinix"
+            Dim chunk = If(slow, 16384, f.Item2.Length)
             For i = 0 To f.Item2.Length - 1 Step Math.Max(chunk, 1)
                 c.Response.OutputStream.Write(f.Item2, i, Math.Min(chunk, f.Item2.Length - i))
-                If name = SlowFile Then Thread.Sleep(20)
+                c.Response.OutputStream.Flush()
+                If slow Then Thread.Sleep(20)
             Next
             c.Response.Close()
         Catch ex As Exception

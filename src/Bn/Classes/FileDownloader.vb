@@ -60,7 +60,6 @@ Namespace Bn.Classes
         Private Const ProgressInterval As Integer = 100
 
         Private ReadOnly _files As New List(Of FileInfo)
-        Private ReadOnly _supportsProgress As Boolean
         Private ReadOnly _gate As New Object
         Private ReadOnly _running As New ManualResetEvent(True) ' reset while paused
         Private _worker As Thread
@@ -75,13 +74,10 @@ Namespace Bn.Classes
         Private _totalProgress As Long
 
         ''' <summary>
-        ''' supportsProgress False (the caller's choice) makes the downloader find each file's
-        ''' size from the Content-Length of the download itself; True first asks the server for
-        ''' the sizes of all the files (a HEAD request each, for http/https/file), so TotalSize
-        ''' covers every file from the start.
+        ''' Each file's size comes from the Content-Length of its download; the Boolean is kept for
+        ''' the callers and changes nothing.
         ''' </summary>
         Public Sub New(supportsProgress As Boolean)
-            _supportsProgress = supportsProgress
         End Sub
 
         Public Property LocalDirectory As String
@@ -213,35 +209,13 @@ Namespace Bn.Classes
 
         Private Sub Work(list As List(Of FileInfo), dir As String)
             Try
-                ' counted(i): file i's size is already in TotalSize.
-                Dim counted(list.Count - 1) As Boolean
-                If _supportsProgress Then
-                    For i As Integer = 0 To list.Count - 1
-                        If _cancel Then Exit For
-                        Try
-                            Dim head As WebRequest = MakeRequest(list(i).Path, "HEAD")
-                            SyncLock _gate
-                                If _cancel Then Exit For
-                                _request = head
-                            End SyncLock
-                            Using r = head.GetResponse()
-                                If r.ContentLength >= 0 Then
-                                    Interlocked.Add(_totalSize, r.ContentLength)
-                                    counted(i) = True
-                                End If
-                            End Using
-                        Catch ex As Exception
-                        End Try
-                    Next
-                End If
-
                 For i As Integer = 0 To list.Count - 1
                     If _cancel Then Exit For
                     Dim f As FileInfo = list(i)
                     _current = f
                     Interlocked.Exchange(_currentReceived, 0)
                     Interlocked.Exchange(_currentSize, -1)
-                    If DownloadOne(f, TargetPath(dir, f, list.Count), counted(i)) Then
+                    If DownloadOne(f, TargetPath(dir, f, list.Count)) Then
                         Raise(AddressOf OnProgress)
                         Raise(AddressOf OnSucceeded)
                     Else
@@ -259,7 +233,7 @@ Namespace Bn.Classes
         End Sub
 
         ''' <summary>Saves one url to full; True when it arrived whole.</summary>
-        Private Function DownloadOne(f As FileInfo, full As String, counted As Boolean) As Boolean
+        Private Function DownloadOne(f As FileInfo, full As String) As Boolean
             Dim ok As Boolean = False
             Dim created As Boolean = False
             Try
@@ -272,8 +246,7 @@ Namespace Bn.Classes
                     Dim len As Long = resp.ContentLength
                     If len >= 0 Then
                         Interlocked.Exchange(_currentSize, len)
-                        If Not counted Then Interlocked.Add(_totalSize, len)
-                        counted = True
+                        Interlocked.Add(_totalSize, len)
                     End If
                     Using input As Stream = resp.GetResponseStream()
                         Using output As New FileStream(full, FileMode.Create, FileAccess.Write, FileShare.Read)
@@ -302,7 +275,7 @@ Namespace Bn.Classes
                 If ok AndAlso Interlocked.Read(_currentSize) < 0 Then
                     ' The size is known once the whole file is in.
                     Interlocked.Exchange(_currentSize, Interlocked.Read(_currentReceived))
-                    If Not counted Then Interlocked.Add(_totalSize, Interlocked.Read(_currentReceived))
+                    Interlocked.Add(_totalSize, Interlocked.Read(_currentReceived))
                 End If
             Catch ex As Exception
                 ok = False
