@@ -16,7 +16,7 @@ Namespace AutoUpdate
     ''' </summary>
     Public Class AutoUpdate
 
-        ''' <summary>CommandLine is not used (Win passes its CommandLine field, never set).</summary>
+        ''' <summary>CommandLine, the program's command line, is not used.</summary>
         Public Function AutoUpdate(CommandLine As String, url As String) As Boolean
             Dim temp As String = Nothing
             Try

@@ -97,6 +97,40 @@ Public Class BrowserTests
     End Sub
 
     <Fact>
+    Public Sub SavePageWritesPageToPickedFile()
+        UI.Run(Sub()
+                   Using site As New Site
+                       Dim a = site.AddText("a.html", "<html><body>Saved page</body></html>")
+                       Dim target = Path.Combine(TempDir(), "saved.html")
+                       Dim skin = OpenWin()
+                       Go(skin, a)
+                       ' The file dialog is answered as a user does: type the name, press Save.
+                       Dim answer As New Windows.Forms.Timer With {.Interval = 300}
+                       AddHandler answer.Tick, Sub()
+                                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not f.GetType().Assembly.FullName.StartsWith("Cyvinix"))
+                                                   If dialog Is Nothing Then Return
+                                                   answer.Stop()
+                                                   Dim all = Descendants(dialog).ToList()
+                                                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = target
+                                                   all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                               End Sub
+                       answer.Start()
+                       MenuCommand(skin, "Save page")
+                       Assert.Equal("<html><body>Saved page</body></html>", File.ReadAllText(target))
+                   End Using
+               End Sub)
+    End Sub
+
+    Private Shared Iterator Function Descendants(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d In Descendants(child)
+                Yield d
+            Next
+        Next
+    End Function
+
+    <Fact>
     Public Sub HistoryPanelOpensPickedAddressAndClears()
         UI.Run(Sub()
                    Using site As New Site
