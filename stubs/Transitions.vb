@@ -17,10 +17,11 @@ Namespace Transitions
         Function Ease(t As Double) As Double
     End Interface
 
-    Public Class TransitionType_EaseInEaseOut
+    ' The length, kept, and the progress clamped to 0..1 before each type shapes it.
+    Public MustInherit Class TransitionTypeBase
         Implements ITransitionType
         Private ReadOnly _ms As Integer
-        Public Sub New(transitionTime As Integer)
+        Protected Sub New(transitionTime As Integer)
             _ms = Math.Max(0, transitionTime)
         End Sub
         Public ReadOnly Property Duration As Integer Implements ITransitionType.Duration
@@ -28,83 +29,64 @@ Namespace Transitions
                 Return _ms
             End Get
         End Property
-        ' Slow start, fast middle, slow end (half a cosine wave).
         Public Function Ease(t As Double) As Double Implements ITransitionType.Ease
-            t = Math.Max(0.0, Math.Min(1.0, t))
+            Return Shape(Math.Max(0.0, Math.Min(1.0, t)))
+        End Function
+        Protected MustOverride Function Shape(t As Double) As Double
+    End Class
+
+    Public Class TransitionType_EaseInEaseOut
+        Inherits TransitionTypeBase
+        Public Sub New(transitionTime As Integer)
+            MyBase.New(transitionTime)
+        End Sub
+        ' Slow start, fast middle, slow end (half a cosine wave).
+        Protected Overrides Function Shape(t As Double) As Double
             Return (1.0 - Math.Cos(Math.PI * t)) / 2.0
         End Function
     End Class
 
     Public Class TransitionType_CriticalDamping
-        Implements ITransitionType
-        Private ReadOnly _ms As Integer
-        Private Const K As Double = 5.0
+        Inherits TransitionTypeBase
         Public Sub New(transitionTime As Integer)
-            _ms = Math.Max(0, transitionTime)
+            MyBase.New(transitionTime)
         End Sub
-        Public ReadOnly Property Duration As Integer Implements ITransitionType.Duration
-            Get
-                Return _ms
-            End Get
-        End Property
-        ' Fast approach that slows as it nears the end: 1 - e^(-Kt), scaled to reach exactly 1.
-        Public Function Ease(t As Double) As Double Implements ITransitionType.Ease
-            t = Math.Max(0.0, Math.Min(1.0, t))
-            Return (1.0 - Math.Exp(-K * t)) / (1.0 - Math.Exp(-K))
+        ' Fast approach that slows as it nears the end: 1 - e^(-5t), scaled to reach exactly 1.
+        Protected Overrides Function Shape(t As Double) As Double
+            Return (1.0 - Math.Exp(-5.0 * t)) / (1.0 - Math.Exp(-5.0))
         End Function
     End Class
 
     Public Class TransitionType_Bounce
-        Implements ITransitionType
-        Private ReadOnly _ms As Integer
+        Inherits TransitionTypeBase
         Public Sub New(transitionTime As Integer)
-            _ms = Math.Max(0, transitionTime)
+            MyBase.New(transitionTime)
         End Sub
-        Public ReadOnly Property Duration As Integer Implements ITransitionType.Duration
-            Get
-                Return _ms
-            End Get
-        End Property
         ' Springs past the destination (about 13% at a third of the time), swings back a little,
         ' and settles exactly on it.
-        Public Function Ease(t As Double) As Double Implements ITransitionType.Ease
-            t = Math.Max(0.0, Math.Min(1.0, t))
+        Protected Overrides Function Shape(t As Double) As Double
             Return 1.0 - Math.Exp(-5.0 * t) * Math.Cos(3.0 * Math.PI * t) * (1.0 - t)
         End Function
     End Class
 
     Public Class TransitionType_Acceleration
-        Implements ITransitionType
-        Private ReadOnly _ms As Integer
+        Inherits TransitionTypeBase
         Public Sub New(transitionTime As Integer)
-            _ms = Math.Max(0, transitionTime)
+            MyBase.New(transitionTime)
         End Sub
-        Public ReadOnly Property Duration As Integer Implements ITransitionType.Duration
-            Get
-                Return _ms
-            End Get
-        End Property
         ' Starts at rest and speeds up: t^2.
-        Public Function Ease(t As Double) As Double Implements ITransitionType.Ease
-            t = Math.Max(0.0, Math.Min(1.0, t))
+        Protected Overrides Function Shape(t As Double) As Double
             Return t * t
         End Function
     End Class
 
     Public Class TransitionType_Deceleration
-        Implements ITransitionType
-        Private ReadOnly _ms As Integer
+        Inherits TransitionTypeBase
         Public Sub New(transitionTime As Integer)
-            _ms = Math.Max(0, transitionTime)
+            MyBase.New(transitionTime)
         End Sub
-        Public ReadOnly Property Duration As Integer Implements ITransitionType.Duration
-            Get
-                Return _ms
-            End Get
-        End Property
         ' Starts fast and slows to rest: 1 - (1 - t)^2.
-        Public Function Ease(t As Double) As Double Implements ITransitionType.Ease
-            t = Math.Max(0.0, Math.Min(1.0, t))
+        Protected Overrides Function Shape(t As Double) As Double
             Return 1.0 - (1.0 - t) * (1.0 - t)
         End Function
     End Class
