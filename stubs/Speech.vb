@@ -142,15 +142,8 @@ Namespace System.Speech.Recognition
             sampleCount = Math.Max(1, words) * Rate \ 10
         End Sub
 
-        Friend ReadOnly Property Duration As TimeSpan
-            Get
-                Return TimeSpan.FromSeconds(sampleCount / Rate)
-            End Get
-        End Property
-
         ''' <summary>Writes a WAV file (RIFF, PCM) to the stream; the stream is left open.</summary>
         Public Sub WriteToWaveStream(outputStream As Stream)
-            If outputStream Is Nothing Then Throw New ArgumentNullException(NameOf(outputStream))
             Dim dataBytes = sampleCount * 2
             Using ms As New MemoryStream(44 + dataBytes)
                 Using w As New BinaryWriter(ms, Global.System.Text.Encoding.ASCII, True)
@@ -176,14 +169,12 @@ Namespace System.Speech.Recognition
     End Class
 
     Public Class RecognitionResult
-        Friend Sub New(text As String, confidence As Single, grammar As Grammar, audio As RecognizedAudio)
+        Friend Sub New(text As String, grammar As Grammar, audio As RecognizedAudio)
             Me.Text = text
-            Me.Confidence = confidence
             Me.Grammar = grammar
             Me.Audio = audio
         End Sub
         Public ReadOnly Property Text As String
-        Public ReadOnly Property Confidence As Single
         ''' <summary>The grammar that matched; Nothing for a rejected phrase.</summary>
         Public ReadOnly Property Grammar As Grammar
         Public ReadOnly Property Audio As RecognizedAudio
@@ -213,18 +204,10 @@ Namespace System.Speech.Recognition
 
     Public Class SpeechDetectedEventArgs
         Inherits EventArgs
-        Friend Sub New(position As TimeSpan)
-            AudioPosition = position
-        End Sub
-        Public ReadOnly Property AudioPosition As TimeSpan
     End Class
 
     Public Class AudioStateChangedEventArgs
         Inherits EventArgs
-        Friend Sub New(state As AudioState)
-            AudioState = state
-        End Sub
-        Public ReadOnly Property AudioState As AudioState
     End Class
 
     ''' <summary>
@@ -232,14 +215,7 @@ Namespace System.Speech.Recognition
     ''' stands for a spoken phrase.
     ''' </summary>
     Public Class SpeechRecognitionEngine
-        Implements IDisposable
-
-        ' Confidence given to a phrase found in a word list, and to one taken by dictation.
-        Private Const ListedConfidence As Single = 0.95F
-        Private Const DictationConfidence As Single = 0.6F
-
         Private ReadOnly loaded As New List(Of Grammar)
-        Private position As TimeSpan = TimeSpan.Zero   ' audio "heard" so far (all silence)
 
         Public Event SpeechDetected As EventHandler(Of SpeechDetectedEventArgs)
         Public Event SpeechRecognized As EventHandler(Of SpeechRecognizedEventArgs)
@@ -257,7 +233,6 @@ Namespace System.Speech.Recognition
         Public ReadOnly Property AudioState As AudioState = AudioState.Stopped
 
         Public Sub LoadGrammar(grammar As Grammar)
-            If grammar Is Nothing Then Throw New ArgumentNullException(NameOf(grammar))
             If loaded.Contains(grammar) Then Throw New InvalidOperationException("The grammar is already loaded.")
             loaded.Add(grammar)
         End Sub
@@ -268,7 +243,6 @@ Namespace System.Speech.Recognition
         End Sub
 
         Public Sub UnloadGrammar(grammar As Grammar)
-            If grammar Is Nothing Then Throw New ArgumentNullException(NameOf(grammar))
             If Not loaded.Remove(grammar) Then Throw New ArgumentException("The grammar is not loaded.", NameOf(grammar))
         End Sub
 
@@ -292,36 +266,28 @@ Namespace System.Speech.Recognition
         ''' when nothing matches raises SpeechDetected then SpeechRecognitionRejected and returns Nothing.
         ''' </summary>
         Public Function EmulateRecognize(inputText As String) As RecognitionResult
-            If inputText Is Nothing Then Throw New ArgumentNullException(NameOf(inputText))
             Dim audio As New RecognizedAudio(inputText)
-            RaiseEvent SpeechDetected(Me, New SpeechDetectedEventArgs(position))
-            position += audio.Duration
+            RaiseEvent SpeechDetected(Me, New SpeechDetectedEventArgs())
 
             Dim byRank = Function(gs As IEnumerable(Of Grammar)) gs.
                 OrderByDescending(Function(g) g.Priority).
                 ThenByDescending(Function(g) g.Weight).
                 FirstOrDefault()
             Dim snapshot = loaded.ToList()
-            Dim confidence = ListedConfidence
             Dim winner = byRank(snapshot.Where(Function(g) TypeOf g IsNot DictationGrammar AndAlso g.Accepts(inputText)))
             If winner Is Nothing Then
-                confidence = DictationConfidence
                 winner = byRank(snapshot.Where(Function(g) TypeOf g Is DictationGrammar AndAlso g.Accepts(inputText)))
             End If
 
             If winner Is Nothing Then
                 RaiseEvent SpeechRecognitionRejected(Me, New SpeechRecognitionRejectedEventArgs(
-                    New RecognitionResult(inputText, 0.0F, Nothing, audio)))
+                    New RecognitionResult(inputText, Nothing, audio)))
                 Return Nothing
             End If
-            Dim result As New RecognitionResult(inputText, confidence, winner, audio)
+            Dim result As New RecognitionResult(inputText, winner, audio)
             RaiseEvent SpeechRecognized(Me, New SpeechRecognizedEventArgs(result))
             Return result
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            loaded.Clear()
-        End Sub
     End Class
 
 End Namespace

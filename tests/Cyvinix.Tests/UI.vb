@@ -117,7 +117,6 @@ Public Class Site : Implements IDisposable
             Dim f = Files(name)
             c.Response.ContentType = f.Item1
             c.Response.ContentLength64 = f.Item2.Length
-            If c.Request.HttpMethod = "HEAD" Then c.Response.Close() : Return
             ' The download list fetches a file twice (once as its picture): only the downloader's
             ' own request, known by its agent, is slowed.
             Dim slow = name = SlowFile AndAlso c.Request.UserAgent = "Cyvinix"

@@ -9,11 +9,10 @@ Namespace Bn.Classes
     ''' reading in chunks so it can be paused, resumed and stopped. ProgressChanged (at most every
     ''' 100 ms, plus once when a file ends) and FileDownloadSucceeded are raised on the thread that
     ''' called Start when it has a SynchronizationContext (the UI thread), else on the worker.
-    ''' Where the bytes go: when LocalDirectory is an existing folder or ends with a separator, or
-    ''' when Files holds more than one url, it is the folder (created if missing) and each file is
-    ''' saved there under its Name; otherwise (the caller's case, one file and a path ending in the
-    ''' file name) LocalDirectory is the path of the saved file itself and its folder is created if
-    ''' missing. A file that is stopped or fails part way is deleted.
+    ''' Where the bytes go: when LocalDirectory is an existing folder or ends with a separator, each
+    ''' file is saved there under its Name; otherwise (the caller's case, a path ending in the file
+    ''' name) LocalDirectory is the path of the saved file itself. The folder is created if missing.
+    ''' A file that is stopped or fails part way is deleted.
     ''' </summary>
     Public Class FileDownloader
         Implements IDisposable
@@ -175,11 +174,11 @@ Namespace Bn.Classes
             If w IsNot Nothing AndAlso w IsNot Thread.CurrentThread Then w.Join(10000)
         End Sub
 
-        Private Function TargetPath(dir As String, file As FileInfo, count As Integer) As String
+        Private Function TargetPath(dir As String, file As FileInfo) As String
             If String.IsNullOrEmpty(dir) Then dir = AppDomain.CurrentDomain.BaseDirectory
             ' A backslash is a Windows separator; on Mono under Unix make it the native one.
             If Path.DirectorySeparatorChar = "/"c Then dir = dir.Replace("\"c, "/"c)
-            Dim isFolder As Boolean = count > 1 OrElse Directory.Exists(dir) OrElse
+            Dim isFolder As Boolean = Directory.Exists(dir) OrElse
                 dir.EndsWith(Path.DirectorySeparatorChar) OrElse dir.EndsWith(Path.AltDirectorySeparatorChar)
             Dim full As String
             If isFolder Then
@@ -193,12 +192,11 @@ Namespace Bn.Classes
             Return full
         End Function
 
-        Private Shared Function MakeRequest(url As String, method As String) As WebRequest
+        Private Shared Function MakeRequest(url As String) As WebRequest
             Dim req As WebRequest = WebRequest.Create(url)
             req.Timeout = 30000
             Dim http = TryCast(req, HttpWebRequest)
             If http IsNot Nothing Then
-                http.Method = method
                 http.AllowAutoRedirect = True
                 http.ReadWriteTimeout = 30000
                 http.UserAgent = "Cyvinix"
@@ -215,7 +213,7 @@ Namespace Bn.Classes
                     _current = f
                     Interlocked.Exchange(_currentReceived, 0)
                     Interlocked.Exchange(_currentSize, -1)
-                    If DownloadOne(f, TargetPath(dir, f, list.Count)) Then
+                    If DownloadOne(f, TargetPath(dir, f)) Then
                         Raise(AddressOf OnProgress)
                         Raise(AddressOf OnSucceeded)
                     Else
@@ -237,7 +235,7 @@ Namespace Bn.Classes
             Dim ok As Boolean = False
             Dim created As Boolean = False
             Try
-                Dim req As WebRequest = MakeRequest(f.Path, "GET")
+                Dim req As WebRequest = MakeRequest(f.Path)
                 SyncLock _gate
                     If _cancel Then Return False
                     _request = req
