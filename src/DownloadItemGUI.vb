@@ -142,6 +142,7 @@ Public Class DownloadItemGUI
     Private Sub WC_FileDownloadSucceeded(sender As Object, e As EventArgs) Handles WC.FileDownloadSucceeded
         Try
             ProgressLine.BackColor = Color.DimGray
+            FileLocLink.Visible = True
         Catch ex As Exception
         End Try
 

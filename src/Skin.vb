@@ -111,8 +111,10 @@ Public Class Skin
     End Sub
 
     Private Sub Showloader_Tick(sender As Object, e As EventArgs) Handles Showloader.Tick
-        ' The title bar, hidden in the designer, is shown once the window is up.
+        ' The title bar and the bottom strip with the resize grip, hidden in the designer, are
+        ' shown once the window is up.
         Panel4.Visible = True
+        Panel8.Visible = True
         Showloader.Stop()
     End Sub
 

@@ -217,6 +217,9 @@ Public Class BrowserTests
                        MenuCommand(skin, "Bookmark")
                        Assert.Equal(before + 1, Settings.BookmarkLog.Count)
                        Assert.Equal(View(skin).SubCore2.DocumentTitle & " - " & a, Settings.BookmarkLog(before))
+                       Settings.Save()
+                       Settings.Reload()
+                       Assert.Equal(before + 1, Settings.BookmarkLog.Count)
                    End Using
                End Sub)
     End Sub

@@ -26,6 +26,7 @@ Public Class DownloadTests
                        Assert.True(UI.WaitFor(Function() File.Exists(Path.Combine(folder, "data.zip")) AndAlso Not item.WC.CanPause))
                        Assert.Equal(data, File.ReadAllBytes(Path.Combine(folder, "data.zip")))
                        Assert.True(UI.WaitFor(Function() item.Speed.Text = "300KB / 300KB"))
+                       Assert.True(UI.WaitFor(Function() item.FileLocLink.Visible))
                        Assert.Equal(folder, Settings.DownloadLocation(Settings.DownloadLocation.Count - 1))
                        Assert.Equal(Date.Today & "  data.zip", Settings.DownloadName(Settings.DownloadName.Count - 1))
 

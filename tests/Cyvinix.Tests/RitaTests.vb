@@ -48,6 +48,7 @@ Public Class RitaTests
                    Assert.Equal(New Point(start.X + 30, start.Y + 20), rita.Location)
 
                    Dim size = rita.Size
+                   Assert.True(UI.WaitFor(Function() skin.Panel8.Visible))
                    Raise(skin.Button6, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                    Cursor.Position = Cursor.Position + New Size(40, 25)
                    Assert.True(UI.WaitFor(Function() rita.Size = size + New Size(40, 25)))
