@@ -23,18 +23,9 @@ Namespace Bn.Classes
 
             Public Sub New(path As String)
                 _path = path
-                Dim n As String = ""
-                Try
-                    Dim u As New Uri(path)
-                    n = Uri.UnescapeDataString(u.Segments(u.Segments.Length - 1)).Trim("/"c)
-                Catch ex As Exception
-                    Dim p As String = If(path, "")
-                    Dim cut As Integer = p.IndexOfAny(New Char() {"?"c, "#"c})
-                    If cut >= 0 Then p = p.Substring(0, cut)
-                    n = p.Substring(p.LastIndexOfAny(New Char() {"/"c, "\"c}) + 1)
-                End Try
-                If n = "" Then n = "download"
-                _name = n
+                Dim u As New Uri(path)
+                _name = Uri.UnescapeDataString(u.Segments(u.Segments.Length - 1)).Trim("/"c)
+                If _name = "" Then _name = "download"
             End Sub
 
             ''' <summary>The url.</summary>
@@ -197,10 +188,8 @@ Namespace Bn.Classes
             req.Timeout = 30000
             Dim http = TryCast(req, HttpWebRequest)
             If http IsNot Nothing Then
-                http.AllowAutoRedirect = True
                 http.ReadWriteTimeout = 30000
                 http.UserAgent = "Cyvinix"
-                http.AutomaticDecompression = DecompressionMethods.None
             End If
             Return req
         End Function
@@ -213,12 +202,9 @@ Namespace Bn.Classes
                     _current = f
                     Interlocked.Exchange(_currentReceived, 0)
                     Interlocked.Exchange(_currentSize, -1)
-                    If DownloadOne(f, TargetPath(dir, f)) Then
-                        Raise(AddressOf OnProgress)
-                        Raise(AddressOf OnSucceeded)
-                    Else
-                        Raise(AddressOf OnProgress)
-                    End If
+                    Dim ok As Boolean = DownloadOne(f, TargetPath(dir, f))
+                    Raise(AddressOf OnProgress)
+                    If ok Then Raise(AddressOf OnSucceeded)
                 Next
             Catch ex As Exception
                 ' A folder that cannot be made or a bad url ends the run quietly.
