@@ -12,7 +12,7 @@ Public Class DownloadItemGUI
     Private customdpath As String = My.Settings.Customdownloadpath
     Private Custompath As Boolean = False
     Private C1 As String
-    Private fsize As Integer
+    Private fsize As Long
     Private C2 As String
     Private fn As String
 
@@ -23,15 +23,18 @@ Public Class DownloadItemGUI
         Dim TrimmedURL As String = Trim(ImageURL)
         Try
             '   a very basic web url filter to see if is an url
-            If Not TrimmedURL.ToLower.StartsWith("http://") Then
+            If Not TrimmedURL.ToLower.StartsWith("http://") And Not TrimmedURL.ToLower.StartsWith("https://") Then
                 '   add it if not
                 TrimmedURL = "http://" & TrimmedURL
             End If
             '   read a binary stream from ImageUrl
-            Dim client As New Net.WebClient
-            ImageStream = New IO.MemoryStream(client.DownloadData(TrimmedURL))
-            '   read stream to picturebox's Image
+            Using client As New Net.WebClient
+                ImageStream = New IO.MemoryStream(client.DownloadData(TrimmedURL))
+            End Using
+            '   read stream to picturebox's Image, releasing the one it replaces
+            Dim old As Image = pb.Image
             pb.Image = Image.FromStream(ImageStream)
+            If old IsNot Nothing Then old.Dispose()
             Return True
         Catch ex As Exception
             ' Any failure, including a response that is not an image, returns False and leaves the
@@ -41,12 +44,12 @@ Public Class DownloadItemGUI
 
     End Function
     ' function to get the current size 
-    Function GetSize1(thesize As Int32)
+    Function GetSize1(thesize As Int64)
         Dim type As String
         If thesize < 1000000000 Then
             If thesize < 1000000 Then
                 type = "KB"
-                ' The division gives a Double that is rounded back into the Int32 with banker's
+                ' The division gives a Double that is rounded back into the Int64 with banker's
                 ' rounding, so 1,500,000 bytes shows as "2MB" and anything under 500 bytes shows
                 ' as "0KB".
                 thesize /= 1000
@@ -65,7 +68,7 @@ Public Class DownloadItemGUI
         C1 = thesize & type
     End Function
     ' function to get total size 
-    Function GetSize2(thesize As Int32)
+    Function GetSize2(thesize As Int64)
         Dim type As String
         If thesize < 1000000000 Then
             If thesize < 1000000 Then
@@ -97,7 +100,7 @@ Public Class DownloadItemGUI
 
     End Function
     ' starting download
-    Function FileUrl(link As String, filename As String, size As Int32)
+    Function FileUrl(link As String, filename As String, size As Int64)
         ' In Visual Basic an empty String also equals Nothing, so a blank setting falls back to
         ' the Downloads folder too.
         If customdpath = Nothing Then
@@ -215,7 +218,8 @@ Public Class DownloadItemGUI
         Catch ex As Exception
         End Try
 
-        Speed.Text = C1 & " / " & C2
+        ' Labels belong to the UI thread; the transitions below hand themselves over to it.
+        Invoke(Sub() Speed.Text = C1 & " / " & C2)
         ' Only -1 and exact multiples of 10 move the bar; any other value leaves it as it was.
         ' Widths are out of the 227-pixel track, so 50 gives 80 and 100 fills it.
         If WC.CurrentFilePercentage(1) = -1 Then

@@ -2,8 +2,8 @@ Imports WolframAlphaNET
 
 Public Class Return_Computation
     Private Sub Title_TextChanged(sender As Object, e As EventArgs) Handles Title.TextChanged
-        ' Title must not be empty: Substring(0, 1) throws otherwise.
-        Lt.Text = Title.Text.Substring(0, 1).ToString
+        ' The first letter of the title; an empty title leaves it empty.
+        Lt.Text = Strings.Left(Title.Text, 1)
     End Sub
     Private Sub Subtitle_TextChanged(sender As Object, e As EventArgs) Handles Subtitle.TextChanged
         ' Subtitle text arriving ends the waiting state.

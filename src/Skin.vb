@@ -56,9 +56,9 @@ Public Class Skin
     Dim bb As Boolean
     Private Sub Sync()
         CurLocation = Cursor.Position
-        ' The baseline is this control's size, taken at the same moment as the cursor position, so
-        ' both halves of the resize delta refer to the same press.
-        AppLocation = Size
+        ' The baseline is the form's size, the one Resize_Tick sets, taken at the same moment as the
+        ' cursor position, so both halves of the resize delta refer to the same press.
+        AppLocation = Me.ParentForm.Size
     End Sub
 
 #End Region

@@ -270,16 +270,17 @@ Public Class Speak
 
     End Sub
     ''' <summary>
-    ''' Reads keys.txt and the dictionary file as comma-separated lists; a missing file throws here.
+    ''' Reads keys.txt and the dictionary file as comma-separated lists, blank entries skipped; a
+    ''' missing file throws here.
     ''' </summary>
     Private Sub startSpeach()
 
-        keys.AddRange(Split(My.Computer.FileSystem.ReadAllText("keys.txt"), ","))
+        keys.AddRange(My.Computer.FileSystem.ReadAllText("keys.txt").Split({","c}, StringSplitOptions.RemoveEmptyEntries))
         Try
             reco.UnloadAllGrammars()
         Catch ex As Exception : End Try
         Dim document As New SrgsDocument
-        Dim w() As String = Split(My.Computer.FileSystem.ReadAllText(dic), ",")
+        Dim w() As String = My.Computer.FileSystem.ReadAllText(dic).Split({","c}, StringSplitOptions.RemoveEmptyEntries)
         wordlist.Clear()
         For Each word In w
             wordlist.Add(word)
@@ -292,17 +293,18 @@ Public Class Speak
         Dim gram As New DictationGrammar
         gram.Name = "Free"
         'Load our dictionary words
-        Dim gram2 As New Grammar(document)
+        ' With no words there is no dictionary grammar, and dictation is loaded alone.
+        Dim gram2 As Grammar = If(w.Length > 0, New Grammar(document), Nothing)
 
         ' Priority 1 and weight 1 against dictation's 0.8 favour dictionary words over free
         ' dictation.
-        gram2.Priority = 1 '; put this grammar in first
+        If gram2 IsNot Nothing Then gram2.Priority = 1 '; put this grammar in first
         gram.Weight = 0.8
-        gram2.Weight = 1
+        If gram2 IsNot Nothing Then gram2.Weight = 1
 
 
         Try
-            reco.LoadGrammarAsync(gram2)
+            If gram2 IsNot Nothing Then reco.LoadGrammarAsync(gram2)
             reco.LoadGrammarAsync(gram)
         Catch ex As Exception : End Try
 
@@ -310,7 +312,9 @@ Public Class Speak
             reco.SetInputToDefaultAudioDevice()
             ' Multiple mode keeps recognising after each result instead of stopping after one.
             reco.RecognizeAsync(System.Speech.Recognition.RecognizeMode.Multiple)
-        Catch ex As Exception : End Try
+        Catch ex As Exception
+            state = "Click to enable voice recognition..."
+        End Try
     End Sub
     Private Sub state_changed() Handles reco.AudioStateChanged
         If Off() = True Then Exit Sub
@@ -329,7 +333,9 @@ Public Class Speak
     End Sub
     Public Sub GoogleSpeechRecog()
         On Error Resume Next
-        ' With no keys loaded nothing is sent and googletext keeps its previous value.
+        ' "{" is the no-transcript mark: it stays unless this request brings a transcript.
+        googletext = "{"
+        ' With no keys loaded nothing is sent.
         Select Case keys.Count
             Case 0
                 Exit Sub
@@ -363,6 +369,8 @@ Public Class Speak
         stream.Write(audiobytes, 0, audiobytes.Length)
         stream.Close()
         Dim resp As HttpWebResponse = FLACreq.GetResponse()
+        ' A failure so far (no file, no connection, an error status) leaves the mark.
+        If Err.Number <> 0 Then Exit Sub
         If resp.StatusCode = HttpStatusCode.OK Then
             Dim sr As System.IO.StreamReader = New System.IO.StreamReader(resp.GetResponseStream())
             Dim respread As String = sr.ReadToEnd
@@ -376,6 +384,7 @@ Public Class Speak
             respread = Split(respread, """")(0)
             googletext = respread
         End If
+        resp.Close()
     End Sub
 
 

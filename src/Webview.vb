@@ -66,7 +66,9 @@ Public Class Webview
         End If
 
     End Function
+    ' The engine raises its events on its own thread; each handler hands itself to the UI thread.
     Private Sub Core_AddressChanged(sender As Object, e As CefSharp.AddressChangedEventArgs) Handles Core.AddressChanged
+        If InvokeRequired Then BeginInvoke(Sub() Core_AddressChanged(sender, e)) : Return
         ExecuteSubcore()
 
         Try
@@ -79,6 +81,7 @@ Public Class Webview
 
 
     Private Sub Core_FrameLoadStart(sender As Object, e As CefSharp.FrameLoadStartEventArgs) Handles Core.FrameLoadStart
+        If InvokeRequired Then BeginInvoke(Sub() Core_FrameLoadStart(sender, e)) : Return
         Try
             CType(Me.ParentForm.Controls(0), WinSkin).LoadInProg()
         Catch ex As Exception
@@ -91,6 +94,7 @@ Public Class Webview
     End Sub
 
     Private Sub Core_LoadingStateChanged(sender As Object, e As LoadingStateChangedEventArgs) Handles Core.LoadingStateChanged
+        If InvokeRequired Then BeginInvoke(Sub() Core_LoadingStateChanged(sender, e)) : Return
         ' A load in progress calls LoadInProg, and a finished load starts ProgBar.
         If Core.IsLoading Then
             CType(Me.ParentForm.Controls(0), WinSkin).LoadInProg()
@@ -202,9 +206,8 @@ Public Class Webview
             My.Settings.currentpagetitle = SubCore2.DocumentTitle
             Me.ParentForm.Text = SubCore2.DocumentTitle
             CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text = SubCore2.DocumentTitle
-            ' The secure flag comes only from the mirrored URL containing "https", with case
-            ' ignored.
-            If SubCore2.Url.ToString.ToLower.Contains("https") Then
+            ' The secure flag comes only from the mirrored URL's scheme being https.
+            If SubCore2.Url.Scheme = Uri.UriSchemeHttps Then
                 My.Settings.CurrentPageIsSafe = True
             Else
                 My.Settings.CurrentPageIsSafe = False
@@ -284,6 +287,7 @@ Public Class Webview
             Dim g As Graphics = Nothing
             g = Graphics.FromImage(b)
             g.CopyFromScreen(0, 0, 0, 0, b.Size)
+            g.Dispose()
             Dim P As New Paint
             P.Show()
             P.PictureBox1.Image = b

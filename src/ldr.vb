@@ -75,7 +75,8 @@ Public Class ldr
         ElseIf w = 5 Then
             Transition.Run(Me, "BackColor", Purple, New TransitionType_EaseInEaseOut(500))
         End If
-        My.Settings.Color = BackColor
+        ' The colour being faded to; BackColor still holds the old one while the transition runs.
+        My.Settings.Color = {Yellow, Green, Red, Blue, Purple}(w - 1)
     End Function
 
     Private Sub Speak_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -291,15 +292,16 @@ Public Class ldr
         End If
     End Sub
     Private Sub startSpeach()
-        keys.AddRange(Split(My.Computer.FileSystem.ReadAllText("keys.txt"), ","))
+        keys.AddRange(My.Computer.FileSystem.ReadAllText("keys.txt").Split({","c}, StringSplitOptions.RemoveEmptyEntries))
         Try
             reco.UnloadAllGrammars()
         Catch ex As Exception
 
         End Try
         Dim DictionaryGrammar As New SrgsDocument()
-        ' The dictionary file must exist, since reading it has no error handling here.
-        Dim butvocab As String() = Split(My.Computer.FileSystem.ReadAllText(dic), ",")
+        ' The dictionary file must exist, since reading it has no error handling here. Blank
+        ' entries (an emptied file reads as one) are skipped, as a grammar word may not be blank.
+        Dim butvocab As String() = My.Computer.FileSystem.ReadAllText(dic).Split({","c}, StringSplitOptions.RemoveEmptyEntries)
         wordlist.Clear()
         For Each s As String In butvocab
             wordlist.Add(s)
@@ -312,16 +314,17 @@ Public Class ldr
 
         Dim freeSpeechGrammar As New DictationGrammar()
         freeSpeechGrammar.Name = "Free"
-        Dim dictGrammar As New Grammar(DictionaryGrammar)
+        ' With no words there is no dictionary grammar, and dictation is loaded alone.
+        Dim dictGrammar As Grammar = If(butvocab.Length > 0, New Grammar(DictionaryGrammar), Nothing)
         ' Priority 1 and weight 1, against the dictation weight of 0.8, make a listed word win
         ' when both grammars match.
-        dictGrammar.Priority = 1
+        If dictGrammar IsNot Nothing Then dictGrammar.Priority = 1
 
         freeSpeechGrammar.Weight = 0.8
-        dictGrammar.Weight = 1
+        If dictGrammar IsNot Nothing Then dictGrammar.Weight = 1
 
         Try
-            reco.LoadGrammarAsync(dictGrammar)
+            If dictGrammar IsNot Nothing Then reco.LoadGrammarAsync(dictGrammar)
             reco.LoadGrammarAsync(freeSpeechGrammar)
         Catch ex As Exception : End Try
 
@@ -331,7 +334,9 @@ Public Class ldr
             ' Multiple keeps the engine listening after each result instead of stopping at the
             ' first.
             reco.RecognizeAsync(RecognizeMode.Multiple)
-        Catch ex As Exception : End Try
+        Catch ex As Exception
+            state = "Click to enable voice recognition..."
+        End Try
     End Sub
 
     Private Sub state_changed() Handles reco.AudioStateChanged
@@ -356,8 +361,10 @@ Public Class ldr
 
     Public Sub GoogleSpeechRecog()
         On Error Resume Next
+        ' "{" is the no-transcript mark: it stays unless this request brings a transcript.
+        googletext = "{"
         Select Case True
-            ' With no keys loaded, nothing is sent and googletext keeps its last value.
+            ' With no keys loaded, nothing is sent.
             Case keys.Count = 0
                 Exit Sub
         End Select
@@ -394,6 +401,8 @@ Public Class ldr
         wStream.Write(lastReading, 0, lastReading.Length)
         wStream.Close()
         Dim wResp As Net.HttpWebResponse = DirectCast(wReq.GetResponse, Net.HttpWebResponse)
+        ' A failure so far (no file, no connection, an error status) leaves the mark.
+        If Err.Number <> 0 Then Exit Sub
         If wResp.StatusCode = Net.HttpStatusCode.OK Then
             Dim sr As New IO.StreamReader(wResp.GetResponseStream)
             Dim rawResp As String = sr.ReadToEnd
@@ -409,6 +418,7 @@ Public Class ldr
             rawResp = Split(rawResp, """")(0)
             googletext = rawResp
         End If
+        wResp.Close()
 
     End Sub
     Private Sub reco_SpeechDetected(sender As Object, e As SpeechDetectedEventArgs) Handles reco.SpeechDetected

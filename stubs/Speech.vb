@@ -46,12 +46,13 @@ Namespace System.Speech.Recognition.SrgsGrammar
         End Sub
     End Class
 
-    ''' <summary>A choice of one among several words or phrases.</summary>
+    ''' <summary>A choice of one among several words or phrases; none may be blank.</summary>
     Public Class SrgsOneOf
         Inherits SrgsElement
         Private ReadOnly list As New List(Of String)
         Public Sub New(ParamArray items As String())
             If items IsNot Nothing Then list.AddRange(items)
+            If list.Any(Function(w) String.IsNullOrEmpty(w)) Then Throw New ArgumentException("A word may not be blank.", NameOf(items))
         End Sub
         Public ReadOnly Property Words As ReadOnlyCollection(Of String)
             Get
@@ -77,7 +78,8 @@ Namespace System.Speech.Recognition
 
     ''' <summary>
     ''' A set of words to recognise, taken from the document's Root rule (or from all its rules when
-    ''' no Root is set) when the grammar is made; later changes to the document do not reach it.
+    ''' no Root is set) when the grammar is made; later changes to the document do not reach it. A
+    ''' document with no words is not a grammar.
     ''' </summary>
     Public Class Grammar
         Private ReadOnly list As New List(Of String)
@@ -95,6 +97,7 @@ Namespace System.Speech.Recognition
                     If one IsNot Nothing Then list.AddRange(one.Words)
                 Next
             Next
+            If list.Count = 0 Then Throw New FormatException("The grammar document holds no words.")
         End Sub
 
         Public Property Name As String = ""

@@ -9,12 +9,16 @@ Public Class DownloadHandler : Implements IDownloadHandler
     ''' </summary>
     Dim customdpath As String = My.Settings.Customdownloadpath
     Dim path As String
+    ''' <summary>
+    ''' The program's first window: its thread owns the download list.
+    ''' </summary>
+    Dim ui As Form = Application.OpenForms(0)
     Public Sub OnBeforeDownload(browser As CefSharp.IBrowser, downloadItem As CefSharp.DownloadItem, callback As CefSharp.IBeforeDownloadCallback) Implements CefSharp.IDownloadHandler.OnBeforeDownload
-
+        ' The engine calls this on its own thread; the list and its items are made on the UI thread.
+        If ui.InvokeRequired Then ui.BeginInvoke(Sub() OnBeforeDownload(browser, downloadItem, callback)) : Return
 
         Dim dtemp As New DownloadItemGUI
-        ' CInt overflows for files larger than Integer.MaxValue bytes, about 2 GB.
-        dtemp.FileUrl(downloadItem.Url, downloadItem.SuggestedFileName, CInt(downloadItem.TotalBytes))
+        dtemp.FileUrl(downloadItem.Url, downloadItem.SuggestedFileName, downloadItem.TotalBytes)
 
         If DownloadClientGUI.Visible = False Then
 

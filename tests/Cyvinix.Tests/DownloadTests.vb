@@ -26,6 +26,7 @@ Public Class DownloadTests
                        Assert.True(UI.WaitFor(Function() File.Exists(Path.Combine(folder, "data.zip")) AndAlso Not item.WC.CanPause))
                        Assert.Equal(data, File.ReadAllBytes(Path.Combine(folder, "data.zip")))
                        Assert.True(UI.WaitFor(Function() item.Speed.Text = "300KB / 300KB"))
+                       Assert.True(UI.WaitFor(Function() item.ProgressLine.Width = 227))
                        Assert.True(UI.WaitFor(Function() item.FileLocLink.Visible))
                        Assert.Equal(folder, Settings.DownloadLocation(Settings.DownloadLocation.Count - 1))
                        Assert.Equal(Date.Today & "  data.zip", Settings.DownloadName(Settings.DownloadName.Count - 1))
@@ -33,6 +34,19 @@ Public Class DownloadTests
                        Go(skin, url2)
                        Assert.Equal(2, list.FlowLayoutPanel1.Controls.Count)
                        Assert.True(UI.WaitFor(Function() File.Exists(Path.Combine(folder, "more.bin"))))
+
+                       ' The engine hands a download over on its own thread; this one says it is 3 GB.
+                       Dim handler As New CefSharpDownloads.DownloadHandler
+                       Dim big As New CefSharp.DownloadItem With {.Url = site.Add("big.iso", "application/octet-stream", Bytes(1000)), .SuggestedFileName = "big.iso", .TotalBytes = 3000000000L}
+                       ThreadPool.QueueUserWorkItem(Sub()
+                                                        Try
+                                                            handler.OnBeforeDownload(Nothing, big, Nothing)
+                                                        Catch ex As Exception
+                                                        End Try
+                                                    End Sub)
+                       Assert.True(UI.WaitFor(Function() list.FlowLayoutPanel1.Controls.Count = 3))
+                       Dim item3 = CType(list.FlowLayoutPanel1.Controls(2), DownloadItemGUI)
+                       Assert.True(UI.WaitFor(Function() item3.Speed.Text = "1KB / 3GB"))
                    End Using
                End Sub)
     End Sub

@@ -179,6 +179,10 @@ Public Class RitaTests
                        listener.unLoadCustomGrammars()
                        Assert.Equal("", File.ReadAllText(words))
                        Assert.Same(free, reco.Grammars.Single())
+
+                       ' Started again with the emptied dictionary, it listens with dictation alone.
+                       listener.GetType().GetMethod("startSpeach", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(listener, Nothing)
+                       Assert.Equal("Free", reco.Grammars.Single().Name)
                    Next
                End Sub)
     End Sub
@@ -192,8 +196,8 @@ Public Class RitaTests
                    host.Show()
                    indicator.BackColor = Color.Navy
                    indicator.ColorChange()
-                   Assert.Equal(Color.Navy, Settings.Color)
-                   Assert.True(UI.WaitFor(Function() indicator.BackColor <> Color.Navy))
+                   Assert.NotEqual(Color.Navy, Settings.Color)
+                   Assert.True(UI.WaitFor(Function() indicator.BackColor = Settings.Color))
                    UI.WaitFor(Function() Not indicator.Raise1.Enabled)
                    indicator.Think()
                    Assert.True(indicator.Raise1.Enabled)
@@ -211,6 +215,8 @@ Public Class RitaTests
                    host.Show()
                    card.Title.Text = "Weather"
                    Assert.Equal("W", card.Lt.Text)
+                   card.Title.Text = ""
+                   Assert.Equal("", card.Lt.Text)
                    card.Subtitle.Text = "Sunny"
                    Assert.False(card.PictureBox3.Visible)
                    Assert.False(card.Label5.Visible)

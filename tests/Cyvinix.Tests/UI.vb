@@ -16,6 +16,8 @@ Module UI
             If Worker Is Nothing Then
                 Worker = New Thread(Sub()
                                         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                                        ' As under a debugger: a control touched from another thread throws.
+                                        Control.CheckForIllegalCrossThreadCalls = True
                                         For Each job In Jobs.GetConsumingEnumerable()
                                             job()
                                         Next
