@@ -38,12 +38,7 @@ Public Class DownloadTests
                        ' The engine hands a download over on its own thread; this one says it is 3 GB.
                        Dim handler As New CefSharpDownloads.DownloadHandler
                        Dim big As New CefSharp.DownloadItem With {.Url = site.Add("big.iso", "application/octet-stream", Bytes(1000)), .SuggestedFileName = "big.iso", .TotalBytes = 3000000000L}
-                       ThreadPool.QueueUserWorkItem(Sub()
-                                                        Try
-                                                            handler.OnBeforeDownload(Nothing, big, Nothing)
-                                                        Catch ex As Exception
-                                                        End Try
-                                                    End Sub)
+                       ThreadPool.QueueUserWorkItem(Sub() handler.OnBeforeDownload(Nothing, big, Nothing))
                        Assert.True(UI.WaitFor(Function() list.FlowLayoutPanel1.Controls.Count = 3))
                        Dim item3 = CType(list.FlowLayoutPanel1.Controls(2), DownloadItemGUI)
                        Assert.True(UI.WaitFor(Function() item3.Speed.Text = "1KB / 3GB"))
