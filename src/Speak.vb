@@ -42,7 +42,6 @@ Public Class Speak
         Dim color4 As Color = Color.FromArgb(0, 127, 222)
         Dim color5 As Color = Color.FromArgb(235, 11, 64)
         Dim rand As New Random()
-        Dim someInt As Integer = rand.Next()
         ' Next(1, 6) yields 1 to 5, one value per colour.
         Dim d As Integer = rand.Next(1, 6)
         If d = 1 Then
@@ -98,7 +97,7 @@ Public Class Speak
         Raise2.Start()
     End Sub
 
-    Private Sub Raise_Tick(sender As Object, e As EventArgs) Handles Lift.Tick
+    Private Sub Lift_Tick(sender As Object, e As EventArgs) Handles Lift.Tick
         ColorChange()
         p1.BackgroundImage = My.Resources.c
         p2.BackgroundImage = My.Resources.c
@@ -350,9 +349,8 @@ Public Class Speak
         Filestr.Read(ms.GetBuffer(), 0, Filestr.Length)
         Filestr.Close()
         Dim audiobytes As Byte() = ms.GetBuffer()
-        Dim FLACreq As HttpWebRequest = Nothing
         ' Keys are used round robin; with 3 keys, the index runs 0, 1, 2, 0.
-        FLACreq = WebRequest.Create("https://www.google.com/speech-api/v2/recognize?output=json&lang=en-us&key=" & keys.Item(keyindex)) 'API v1 for speech is at "https://www.google.com/speech-api/v1/recognize?lang=en&client=chromium"
+        Dim wReq As HttpWebRequest = WebRequest.Create("https://www.google.com/speech-api/v2/recognize?output=json&lang=en-us&key=" & keys.Item(keyindex)) 'API v1 for speech is at "https://www.google.com/speech-api/v1/recognize?lang=en&client=chromium"
         Select Case keyindex
             Case keys.Count - 1
                 keyindex = 0
@@ -360,15 +358,15 @@ Public Class Speak
                 keyindex = keyindex + 1
         End Select
 
-        FLACreq.Credentials = CredentialCache.DefaultCredentials
-        FLACreq.Method = "POST"
-        FLACreq.ContentType = "audio/l16; rate=16000"
-        FLACreq.Referer = "www.voiceassist.example"
-        FLACreq.ContentLength = audiobytes.Length
-        Dim stream As System.IO.Stream = FLACreq.GetRequestStream()
+        wReq.Credentials = CredentialCache.DefaultCredentials
+        wReq.Method = "POST"
+        wReq.ContentType = "audio/l16; rate=16000"
+        wReq.Referer = "www.voiceassist.example"
+        wReq.ContentLength = audiobytes.Length
+        Dim stream As System.IO.Stream = wReq.GetRequestStream()
         stream.Write(audiobytes, 0, audiobytes.Length)
         stream.Close()
-        Dim resp As HttpWebResponse = FLACreq.GetResponse()
+        Dim resp As HttpWebResponse = wReq.GetResponse()
         ' A failure so far (no file, no connection, an error status) leaves the mark.
         If Err.Number <> 0 Then Exit Sub
         If resp.StatusCode = HttpStatusCode.OK Then

@@ -61,7 +61,6 @@ Public Class ldr
         Dim Purple As Color = Color.FromArgb(235, 11, 64)
 
         Dim icr As New Random
-        Dim d = icr.Next
         ' Next(1, 6) yields 1 to 5, so one of the five colors is always picked.
         Dim w = icr.Next(1, 6)
         If w = 1 Then
@@ -216,8 +215,7 @@ Public Class ldr
 
     Private Sub reco_SpeechRecognized(sender As Object, e As RecognitionEventArgs) Handles reco.SpeechRecognized
         If run = True Then
-            If Off() = True Then : Exit Sub
-            End If
+            If Off() = True Then Exit Sub
 
             Dim phrase As String = ""
             Select Case recogtype
@@ -288,8 +286,7 @@ Public Class ldr
         End If
     End Sub
     Private Sub reco_SpeechFailed() Handles reco.SpeechRecognitionRejected
-        If Off() = True Then : Exit Sub
-        End If
+        If Off() = True Then Exit Sub
     End Sub
     Private Sub startSpeach()
         keys.AddRange(My.Computer.FileSystem.ReadAllText("keys.txt").Split({","c}, StringSplitOptions.RemoveEmptyEntries))
@@ -340,10 +337,7 @@ Public Class ldr
     End Sub
 
     Private Sub state_changed() Handles reco.AudioStateChanged
-        Dim st As System.Exception
-
-        If Off() = True Then : Exit Sub
-        End If
+        If Off() = True Then Exit Sub
 
         Try
             Select Case reco.AudioState
@@ -354,7 +348,7 @@ Public Class ldr
                 Case Else    'Anything else.  
                     state = "Click to enable voice recognition..."
             End Select
-        Catch st
+        Catch ex As Exception
         End Try
 
     End Sub
@@ -368,8 +362,7 @@ Public Class ldr
             Case keys.Count = 0
                 Exit Sub
         End Select
-        Dim fs As IO.FileStream
-        fs = IO.File.OpenRead("temp.wav")
+        Dim fs As IO.FileStream = IO.File.OpenRead("temp.wav")
 
         Dim stm As New IO.MemoryStream
         stm.SetLength(fs.Length)
@@ -381,8 +374,7 @@ Public Class ldr
         fs.Close()
         Dim lastReading = stm.GetBuffer
         'upload the request to google  
-        Dim wReq As Net.HttpWebRequest = Nothing
-        wReq = DirectCast(Net.HttpWebRequest.Create("https://www.google.com/speech-api/v2/recognize?output=json&lang=en-us&key=" & keys(keyindex)), Net.HttpWebRequest)
+        Dim wReq As Net.HttpWebRequest = DirectCast(Net.HttpWebRequest.Create("https://www.google.com/speech-api/v2/recognize?output=json&lang=en-us&key=" & keys(keyindex)), Net.HttpWebRequest)
         'Update the key index we used
         Select Case keyindex
             ' Keys are used in turn. With three keys, the index goes 0, 1, 2, 0.
@@ -422,8 +414,7 @@ Public Class ldr
 
     End Sub
     Private Sub reco_SpeechDetected(sender As Object, e As SpeechDetectedEventArgs) Handles reco.SpeechDetected
-        If Off() = True Then : Exit Sub
-        End If
+        If Off() = True Then Exit Sub
         ' Life is paused so the detection bounce is not overwritten. Detected_Tick starts it
         ' again.
         Life.Stop()
@@ -432,10 +423,10 @@ Public Class ldr
 
     Private Sub Detected_Tick(sender As Object, e As EventArgs) Handles Detected.Tick
         ColorChange()
-        Transition.Run(p1, "Top", 080, New TransitionType_Bounce(300))
-        Transition.Run(p2, "Top", 058, New TransitionType_Bounce(400))
+        Transition.Run(p1, "Top", 80, New TransitionType_Bounce(300))
+        Transition.Run(p2, "Top", 58, New TransitionType_Bounce(400))
 
-        Transition.Run(p3, "Top", 075, New TransitionType_Bounce(800))
+        Transition.Run(p3, "Top", 75, New TransitionType_Bounce(800))
 
         ' FixAign brings all three dots back to 112 after 1600 ms.
         FixAign.Start()
