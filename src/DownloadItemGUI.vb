@@ -93,7 +93,7 @@ Public Class DownloadItemGUI
         FileName.Text = WC.CurrentFile.Name
         fn = WC.CurrentFile.Name
         Try
-            fsize = WC.TotalSize.ToString
+            fsize = WC.TotalSize
         Catch ex As Exception
 
         End Try

@@ -12,8 +12,8 @@ Public Class SideBar
 
         ' The height cap of 1000000000 lets the form take the full screen height.
         Me.Height = My.Computer.Screen.Bounds.Height
-        Transitions.Transition.run((Panel2), "Left", 43, New Transitions.TransitionType_CriticalDamping(400))
-        Transitions.Transition.run((Me), "Width", 346, New Transitions.TransitionType_EaseInEaseOut(200))
+        Transitions.Transition.run(Panel2, "Left", 43, New Transitions.TransitionType_CriticalDamping(400))
+        Transitions.Transition.run(Me, "Width", 346, New Transitions.TransitionType_EaseInEaseOut(200))
         ShowLabel1.Start()
     End Sub
     Private Sub ShowLabel1_Tick(sender As Object, e As EventArgs) Handles ShowLabel1.Tick
@@ -34,7 +34,7 @@ Public Class SideBar
             Label1.Text = "Options"
             Frame.Controls.Add(d)
             count += 1
-            Transitions.Transition.run((Me), "Width", 346, New Transitions.TransitionType_EaseInEaseOut(200))
+            Transitions.Transition.run(Me, "Width", 346, New Transitions.TransitionType_EaseInEaseOut(200))
         Else
             Me.Close()
         End If

@@ -34,11 +34,6 @@ Public Class Webview
         Win.minim()
         Core.Load(Address)
 
-        Try
-
-        Catch ex As Exception
-        End Try
-
     End Function
 
     Public Function SetBookmarkNow()
@@ -46,7 +41,7 @@ Public Class Webview
 
 
         Else
-            My.Settings.BookmarkLog.Add(SubCore2.DocumentTitle & " - " & Core.Address.ToString)
+            My.Settings.BookmarkLog.Add(SubCore2.DocumentTitle & " - " & Core.Address)
         End If
     End Function
     ''' <summary>
@@ -55,7 +50,7 @@ Public Class Webview
     ''' </summary>
     Public Function ExecuteSubcore()
         Core.DownloadHandler = New CefSharpDownloads.DownloadHandler
-        url = Core.Address.ToString
+        url = Core.Address
         ' While OpenFile is set, nothing is mirrored and no title update follows.
         If My.Settings.OpenFile Then
 
@@ -194,12 +189,9 @@ Public Class Webview
         End Try
 
 
-        Dim Failed = " Can`t connect to the page      "
-        Dim txt As String = ".txt"
-        Dim ds As String = ".pdf"
         ' Go sets the tab text to the address, so an address containing .txt or .pdf keeps the
         ' address as its label.
-        If CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text.Contains(txt.ToString) Or CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text.Contains(ds.ToString) Then
+        If CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text.Contains(".txt") Or CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text.Contains(".pdf") Then
             CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text = Core.Address
             Me.ParentForm.Text = Core.Address
         Else
@@ -227,20 +219,19 @@ Public Class Webview
         Try
 
 
-            My.Settings.currentwebpage = Core.Address.ToString
+            My.Settings.currentwebpage = Core.Address
         Catch ex As Exception
 
         End Try
-        Dim Fl = "be displayed"
         ' Failure is detected only from these substrings in the mirrored title.
-        If SubCore2.DocumentTitle.Contains(Fl) Or SubCore2.DocumentTitle.Contains("Navigation Canceled") Then
+        If SubCore2.DocumentTitle.Contains("be displayed") Or SubCore2.DocumentTitle.Contains("Navigation Canceled") Then
             DeclareConFailure()
             CType(Me.ParentForm.Controls(0), WinSkin).XtraTabControl1.SelectedTabPage.Text = "Can`t connect to the page right now"
             conerror.Dock = DockStyle.Bottom
             ' The overlay is sized to this control here, and to the parent form on resize.
             conerror.Height = Me.Height
             Me.Controls.Add(conerror)
-            My.Settings.currentwebpage = Core.Address.ToString
+            My.Settings.currentwebpage = Core.Address
 
             OptionsBar.ct = "Can`t connect to the page right now"
         End If
@@ -248,7 +239,7 @@ Public Class Webview
             ' The date entries and the address entries are added together, so they pair up by
             ' index.
             My.Settings.HDate.Add(Today.Date.Day.ToString & "\" & Today.Date.Month.ToString & "\" & Today.Date.Year.ToString & "    " & SubCore2.DocumentTitle)
-            My.Settings.HistoryLog.Add(Core.Address.ToString())
+            My.Settings.HistoryLog.Add(Core.Address)
             ' Settings are saved on every title change, failure pages included.
             My.Settings.Save()
         End If
@@ -284,8 +275,7 @@ Public Class Webview
             ' The capture covers the whole primary screen, not just this control.
             Dim b As New Bitmap(Screen.PrimaryScreen.Bounds.Width,
                                 Screen.PrimaryScreen.Bounds.Height)
-            Dim g As Graphics = Nothing
-            g = Graphics.FromImage(b)
+            Dim g As Graphics = Graphics.FromImage(b)
             g.CopyFromScreen(0, 0, 0, 0, b.Size)
             g.Dispose()
             Dim P As New Paint

@@ -103,8 +103,7 @@ Public Class Win
             ' fails.
             My.Settings.checkupdate = False
             My.Settings.Save()
-            Dim Myurl As String
-            Myurl = "https://updates.example/share/latest?dl=0"
+            Dim Myurl As String = "https://updates.example/share/latest?dl=0"
             Dim AutoUpdate1 As New AutoUpdate.AutoUpdate
             If AutoUpdate1.AutoUpdate(CommandLine, Myurl) Then
                 Exit Sub
