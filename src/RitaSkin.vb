@@ -18,7 +18,7 @@ Public Class RitaSkin
     Dim drag As Boolean
     Dim mousex As Integer
     Dim mousey As Integer
-    Private Sub Panel4_MouseDown_(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseDown
+    Private Sub Panel4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseDown
         drag = True
         ' Stores the cursor's offset from the form's top-left so the form keeps the same grab
         ' point while it follows the cursor.
@@ -41,13 +41,13 @@ Public Class RitaSkin
         XtraControls.Visible = False
     End Sub
 #Region " Resize Form "
-    Private CurLocation, AppLocation As Point
+    Private CurLocation, AppSize As Point
     'Resize Form
     Private Sub Sync()
         ' Snapshot of the cursor and size at press. Resize_Tick measures every step from this, so
         ' it must be taken before the timer's first tick.
         CurLocation = Cursor.Position
-        AppLocation = Me.Size
+        AppSize = Me.Size
     End Sub
     Public Sub Active()
 
@@ -110,7 +110,7 @@ Public Class RitaSkin
     Private Sub Resize_Tick(sender As Object, e As EventArgs) Handles Resize.Tick
         ' New size is the size at press plus how far the cursor has moved since then. For example,
         ' 571x367 pressed at (800,600) with the cursor now at (850,620) gives 621x387.
-        Me.ParentForm.Size = (AppLocation - CurLocation) + (Cursor.Position) ' Set (Form1) To The New Size
+        Me.ParentForm.Size = AppSize - CurLocation + Cursor.Position ' Set (Form1) To The New Size
         Me.ParentForm.Opacity = 0.8  ' Make The Transparency For Resizing
     End Sub
 #End Region

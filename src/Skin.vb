@@ -22,7 +22,7 @@ Public Class Skin
     End Function
 #End Region
 
-    Private Sub Panel4_MouseDown_(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseDown
+    Private Sub Panel4_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel4.MouseDown
         drag = True
         ' Store the cursor's offset from the form's top-left corner so the point grabbed stays
         ' under the pointer. For example, cursor (500,300) and form (400,250) give (100,50);
@@ -50,7 +50,7 @@ Public Class Skin
 
 #Region "Resizing"
     Private CurLocation As Point
-    Private AppLocation As Point
+    Private AppSize As Point
     Dim Loc As Point
     Dim W, H As Integer
     Dim bb As Boolean
@@ -58,7 +58,7 @@ Public Class Skin
         CurLocation = Cursor.Position
         ' The baseline is the form's size, the one Resize_Tick sets, taken at the same moment as the
         ' cursor position, so both halves of the resize delta refer to the same press.
-        AppLocation = Me.ParentForm.Size
+        AppSize = Me.ParentForm.Size
     End Sub
 
 #End Region
@@ -132,7 +132,7 @@ Public Class Skin
         ' then. For example, 571x367 with the cursor moving from (900,600) to (950,640) gives
         ' 621x407. This runs on every tick while the grip is held, and the 0.8 opacity is restored
         ' to 1 on MouseUp.
-        Me.ParentForm.Size = AppLocation - CurLocation + Cursor.Position
+        Me.ParentForm.Size = AppSize - CurLocation + Cursor.Position
         Me.ParentForm.Opacity = 0.8
     End Sub
 
